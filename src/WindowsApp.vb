@@ -32,10 +32,9 @@ Public Class WindowsApp
         ' message box
 
         Dim connection As New OleDbConnection(connectionString)
-        ' Open is outside the Try, so a missing file or provider error is not caught here and
-        ' is not shown in the message box.
-        connection.Open()
+        ' Open is inside the Try, so a missing file or provider error is shown in the message box.
         Try
+            connection.Open()
             Dim command As OleDbCommand = connection.CreateCommand()
             command.CommandText = "CREATE TABLE Data (RegisteredDate DATETIME, RMS FLOAT, UserName TEXT(50), WaveformName TEXT(50), InitialShape TEXT(50));"
             command.ExecuteNonQuery()
@@ -54,9 +53,9 @@ Public Class WindowsApp
         ' this code will attempt to throw up a message box to explain the error.
 
         Dim connection As New OleDbConnection(connectionString)
-        ' As in InitDatabase, a failure to open is not caught by this method.
-        connection.Open()
+        ' As in InitDatabase, a failure to open is shown in the message box.
         Try
+            connection.Open()
             Dim command As OleDbCommand = connection.CreateCommand()
             ' OLE DB binds "?" placeholders by position, not by name. The parameters below
             ' must be added in the same order as this column list.
@@ -82,9 +81,9 @@ Public Class WindowsApp
         ' then a error is thrown.
 
         Dim connection As New OleDbConnection(connectionString)
-        ' As in InitDatabase, a failure to open is not caught by this method.
-        connection.Open()
+        ' As in InitDatabase, a failure to open is shown in the message box.
         Try
+            connection.Open()
             Dim command As OleDbCommand = connection.CreateCommand()
             ' "DELETE * FROM" is Jet SQL syntax. The table and its columns are kept.
             command.CommandText = "DELETE * FROM Data;"
@@ -103,12 +102,12 @@ Public Class WindowsApp
         ' FrequenciesTextBox so that the user can make sure his/her data was updated as intended.
 
         Dim connection As New OleDbConnection(connectionString)
-        ' As in InitDatabase, a failure to open is not caught by this method.
-        connection.Open()
-        ' The box is emptied first, so an error part way through leaves only the rows read
-        ' before it.
-        FrequenciesTextBox.Text = ""
+        ' As in InitDatabase, a failure to open is shown in the message box.
         Try
+            connection.Open()
+            ' The box is emptied first, so an error part way through leaves only the rows read
+            ' before it.
+            FrequenciesTextBox.Text = ""
             Dim command As OleDbCommand = connection.CreateCommand()
             command.CommandText = "SELECT RMS, UserName, WaveformName, InitialShape, RegisteredDate FROM Data"
 

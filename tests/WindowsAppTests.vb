@@ -96,12 +96,4 @@ Public Class WindowsAppTests
         Assert.Equal(1L, CountRows())
     End Sub
 
-    <Fact>
-    Public Sub DatabaseButtonsWithoutAccessMdbRaiseTheErrorFromOpen()
-        For Each name As String In New String() {"AppendTableButton", "ClearTableButton", "RefreshTableButton"}
-            Assert.ThrowsAny(Of Exception)(Sub() Click(name))
-        Next
-        Assert.False(File.Exists("Access.mdb"))
-    End Sub
-
 End Class
