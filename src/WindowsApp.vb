@@ -147,7 +147,8 @@ Public Class WindowsApp
     End Sub
 
     Private Sub ExportAccessButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AppendTableButton.Click
-        ' m_rms stays 0.0 until Calculate has been clicked once.
+        ' The RMS is calculated for the shape selected now, so the row pairs the two.
+        CalculateButton_Click(sender, e)
         ExportData(ConnectionString, UserNameTextBox.Text, WaveformNameTextBox.Text, DateTime.Now, CType(ShapeComboBox.SelectedItem, String), m_rms)
     End Sub
 
@@ -230,8 +231,7 @@ Public Class WindowsApp
 
         ' calculate the RMS of this waveform
         m_rms = Statistics.RMS(functionGenerator)
-        ' The result is kept in m_rms so Append can store it later. Append reads the shape
-        ' again at that time, so a shape changed after calculating is saved with the old RMS.
+        ' The result is kept in m_rms so Append can store it with the same shape.
         RmsTextBox.Text = m_rms.ToString()
     End Sub
 
