@@ -146,7 +146,7 @@ Public Class WindowsApp
         RefreshView(ConnectionString)
     End Sub
 
-    Private Sub ExportAccessButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AppendTableButton.Click
+    Private Sub AppendTableButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AppendTableButton.Click
         ' The RMS is calculated for the shape selected now, so the row pairs the two.
         CalculateButton_Click(sender, e)
         ExportData(ConnectionString, UserNameTextBox.Text, WaveformNameTextBox.Text, DateTime.Now, CType(ShapeComboBox.SelectedItem, String), m_rms)
