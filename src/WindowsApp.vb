@@ -116,7 +116,7 @@ Public Class WindowsApp
             While reader.Read()
                 ' The column indexes follow the SELECT list order. Jet FLOAT is read as a
                 ' Double.
-                Dim frequency As Double = reader.GetDouble(0)
+                Dim rms As Double = reader.GetDouble(0)
                 Dim userName As String = reader.GetString(1)
                 Dim wavename As String = reader.GetString(2)
                 Dim shape As String = reader.GetString(3)
@@ -128,7 +128,7 @@ Public Class WindowsApp
                 FrequenciesTextBox.Text += userName + ";"
                 FrequenciesTextBox.Text += wavename + ";"
                 FrequenciesTextBox.Text += shape + ";"
-                FrequenciesTextBox.Text += frequency.ToString()
+                FrequenciesTextBox.Text += rms.ToString()
                 FrequenciesTextBox.Text += Environment.NewLine
             End While
         Catch ex As Exception
@@ -159,16 +159,16 @@ Public Class WindowsApp
         ' 1. remove the readonly attribute
         ' 2. initialize the access file
         Try
-            Dim tmp As System.IO.FileAttributes
+            Dim attributes As System.IO.FileAttributes
             ' File.Copy with overwrite fails if the target is read-only, so the attribute is
             ' cleared before copying. It is cleared again afterwards because the copy takes
             ' the attributes of the blank file, and Jet needs write access.
             If System.IO.File.Exists(m_filename) Then
                 ' Get the current attributes for the file
-                tmp = System.IO.File.GetAttributes(m_filename)
+                attributes = System.IO.File.GetAttributes(m_filename)
 
                 ' Unset the read-only attribute
-                System.IO.File.SetAttributes(m_filename, tmp And Not System.IO.FileAttributes.ReadOnly)
+                System.IO.File.SetAttributes(m_filename, attributes And Not System.IO.FileAttributes.ReadOnly)
 
             End If
 
@@ -176,10 +176,10 @@ Public Class WindowsApp
             System.IO.File.Copy(m_empty, m_filename, True)
 
             ' Get the new attributes for the file
-            tmp = System.IO.File.GetAttributes(m_filename)
+            attributes = System.IO.File.GetAttributes(m_filename)
 
             ' Unset the read-only attribute
-            System.IO.File.SetAttributes(m_filename, tmp And Not System.IO.FileAttributes.ReadOnly)
+            System.IO.File.SetAttributes(m_filename, attributes And Not System.IO.FileAttributes.ReadOnly)
 
             ' This creates the Data table in the fresh copy. If the blank file already has
             ' that table, the user only sees a message box.
@@ -227,10 +227,10 @@ Public Class WindowsApp
         End Select
 
         ' generate the FunctionWaveformGenerator data for this waveform
-        Dim functionGenerator As Double() = fwg.GenerateYData()
+        Dim yData As Double() = fwg.GenerateYData()
 
         ' calculate the RMS of this waveform
-        m_rms = Statistics.RMS(functionGenerator)
+        m_rms = Statistics.RMS(yData)
         ' The result is kept in m_rms so Append can store it with the same shape.
         RmsTextBox.Text = m_rms.ToString()
     End Sub
